@@ -95,7 +95,7 @@ Module RunTracker
         Dim dirPerson As DirectoryInfo
 
         ' Create Runs Folder
-        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)  & "\TrackMyRun.mobi")
+        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi")
         try
             if(Not dirPerson.Exists)
             dirPerson.Create()
@@ -104,12 +104,12 @@ Module RunTracker
                 Console.WriteLine("The process failed: {0}", e.ToString())
         End Try
         ' Create Log with blank
-        Dim fs As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)  & "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
+        Dim fs As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs)
         sw.Close()
         fs.Close()
         ' Create KML Files Folder
-        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)  & "\TrackMyRun.mobi\KML")
+        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi\KML")
         try
             if(Not dirPerson.Exists)
             dirPerson.Create()
@@ -154,7 +154,7 @@ Module RunTracker
         updateDataHandler = New EventHandler(AddressOf UpdateData)
         updateDeviceHandler = New EventHandler(AddressOf UpdateDeviceState)
 
-        fs = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/TrackMyRun.mobi/settings.txt", FileMode.OpenOrCreate, FileAccess.Read)
+        fs = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/TrackMyRun.mobi/settings.txt", FileMode.OpenOrCreate, FileAccess.Read)
         Dim sr As StreamReader = New StreamReader(fs)
         ' Settings are 11 lines in this fixed order. A missing line makes ReadLine return Nothing,
         ' and a bad value makes Parse throw. Either one stops reading, so values already read are
@@ -497,7 +497,7 @@ Module RunTracker
             locationString = "no lock"
 
             ' Save log line
-            Dim fs As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)  & "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
+            Dim fs As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
             Dim sw As StreamWriter = New StreamWriter(fs)
             sw.BaseStream.Seek(0, SeekOrigin.End)
             ' Field order is run count, distance, seconds, start, end, average speed, top speed.
@@ -512,7 +512,7 @@ Module RunTracker
 
             ' Write KML!!!!
             'Create filestream
-            fs = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)  & "/TrackMyRun.mobi/KML/run_" & viewLog.runCount.ToString() & ".kml", FileMode.Create, FileAccess.Write)
+            fs = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "/TrackMyRun.mobi/KML/run_" & viewLog.runCount.ToString() & ".kml", FileMode.Create, FileAccess.Write)
             sw = New StreamWriter(fs)
             sw.WriteLine ( "<?xml version=""1.0"" encoding=""UTF-8""?>")
             sw.WriteLine ( "<kml xmlns=""http://www.opengis.net/kml/2.2"">")
