@@ -64,7 +64,7 @@ Namespace Microsoft.WindowsMobile.Samples.Location
         Private ReadOnly values(2) As Double
         Private ReadOnly valid(2) As Boolean
 
-        Friend Sub New(ByVal line As String)
+        Public Sub New(ByVal line As String)
             Dim fields As String() = line.Split(","c)
             For i As Integer = 0 To Math.Min(fields.Length, 3) - 1
                 valid(i) = Double.TryParse(fields(i).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, values(i))
@@ -140,7 +140,7 @@ Namespace Microsoft.WindowsMobile.Samples.Location
         Inherits EventArgs
         Private ReadOnly fix As GpsPosition
 
-        Friend Sub New(ByVal fix As GpsPosition)
+        Public Sub New(ByVal fix As GpsPosition)
             Me.fix = fix
         End Sub
 

@@ -1,0 +1,31 @@
+Public Class StartTests
+    Inherits Sandbox
+
+    <Fact>
+    Public Sub PocketPCStartKeepsTheGpsPoweredUntilExit()
+        Directory.CreateDirectory(DataFolder)
+        File.WriteAllLines(Path.Combine(DataFolder, "settings.txt"), {"metric", "150", "1", "true", "false", "false", "False", "False", "False", "False", "False"})
+        RunProgram(Sub()
+                       Assert.True(Device.Forms.PPCRunForm.Visible)
+                       Assert.True(File.Exists(Path.Combine(DataFolder, "runs.log")))
+                       Assert.True(Directory.Exists(Path.Combine(DataFolder, "KML")))
+                       Assert.Equal({0, 0, 0}, PowerValues())
+                       Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
+                       Assert.Equal("KMH", Device.Forms.PPCRunForm.lblSpeedHeader.Text)
+                       Assert.Equal("KM", Device.Forms.PPCRunForm.lblCurrentUnitHeader.Text)
+                   End Sub)
+        Assert.Equal({4, 4, 4}, PowerValues())
+    End Sub
+
+    <Fact>
+    Public Sub SmartphoneStartsTheSmartphoneScreen()
+        Environment.SetEnvironmentVariable("WINCE_PLATFORM", "Smartphone")
+        Try
+            RunProgram(Sub() Assert.True(Device.Forms.SPRunForm.Visible))
+            Assert.True(RunTracker.isSmartphone)
+        Finally
+            Environment.SetEnvironmentVariable("WINCE_PLATFORM", Nothing)
+            RunTracker.isSmartphone = False
+        End Try
+    End Sub
+End Class
