@@ -13,6 +13,7 @@ Public Class StartTests
                        Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
                        Assert.Equal("KMH", Device.Forms.PPCRunForm.lblSpeedHeader.Text)
                        Assert.Equal("KM", Device.Forms.PPCRunForm.lblCurrentUnitHeader.Text)
+                       Device.Forms.PPCRunForm.MenuItem1.PerformClick()
                    End Sub)
         Assert.Equal({4, 4, 4}, PowerValues())
     End Sub
