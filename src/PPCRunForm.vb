@@ -118,6 +118,10 @@ Public Class PPCRunForm
         RunTracker.SaveLog()
     End Sub
 
+    Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
+        Form1_KeyDown(Me, New KeyEventArgs(Keys.Enter))
+    End Sub
+
     Private Sub tmrHaltPowerDown_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrHaltPowerDown.Tick
         SystemIdleTimerReset()
     End Sub

@@ -153,6 +153,7 @@ Module RunTracker
 
         updateDataHandler = New EventHandler(AddressOf UpdateData)
         updateDeviceHandler = New EventHandler(AddressOf UpdateDeviceState)
+        startTime = DateTime.Now().ToString()
 
         fs = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/TrackMyRun.mobi/settings.txt", FileMode.OpenOrCreate, FileAccess.Read)
         Dim sr As StreamReader = New StreamReader(fs)
@@ -266,6 +267,8 @@ Module RunTracker
 
                     tDistM = tDistM + md
                     tDistK = tDistK + d
+                    If position.Speed > topSpeed Then topSpeed = position.Speed
+                    averageSpeed = tDistM / tSeconds * 3600
 
                     ' Comparing whole parts detects crossing a mile boundary. For example, going
                     ' from 0.98 to 1.03 plays the sound once, and a jump of several miles in one
@@ -274,6 +277,7 @@ Module RunTracker
                     ' play mile passed sound!
                         Dim ms as New MemoryStream(My.Resources.milepassed)
                         Dim p as New SoundPlayer(ms)
+                        p.Load
                         p.Play
                         ms.Dispose
                         End If
@@ -560,11 +564,11 @@ Module RunTracker
             topSpeed = 0
             corrList = ""
             lastCoorRead = Now()
+            caloriesBurnt = 0
             oldLat = 0
             oldLng = 0
             
-            ' The next run's start time is taken here. Before the first SaveLog or ResetRun,
-            ' startTime is empty.
+            ' The next run's start time is taken here, as in SetupDefaults and ResetRun.
             startTime = DateTime.Now().ToString()
 
             loggingActive = false
@@ -587,6 +591,10 @@ Module RunTracker
         oldLat = 0
         oldLng = 0
         startTime = DateTime.Now().ToString()
+        milesString = ""
+        calsString = ""
+        mileBar = 0
+        goalBar = 0
     End Sub
 
 End Module
