@@ -110,4 +110,24 @@ Public MustInherit Class Sandbox
         watcher.Dispose()
         Return shown
     End Function
+
+    ''' <summary>
+    ''' Runs the named test method of this class in a process of its own, as Main below does, where an
+    ''' exception on any thread ends the process as it ends the program; returns what went wrong, or "".
+    ''' </summary>
+    Protected Function RunInItsOwnProcess(ByVal method As String) As String
+        Dim child As New ProcessStartInfo("mono", """" & GetType(Sandbox).Assembly.Location & """ " & Me.GetType().FullName & " " & method) With {.UseShellExecute = False, .RedirectStandardError = True}
+        Using run As Process = Process.Start(child)
+            Dim printed As String = run.StandardError.ReadToEnd()
+            run.WaitForExit()
+            Return If(run.ExitCode = 0, "", "exit code " & run.ExitCode & ": " & printed)
+        End Using
+    End Function
+
+    Public Shared Function Main(ByVal args As String()) As Integer
+        Using test As Sandbox = CType(Activator.CreateInstance(GetType(Sandbox).Assembly.GetType(args(0))), Sandbox)
+            test.GetType().GetMethod(args(1)).Invoke(test, Nothing)
+        End Using
+        Return 0
+    End Function
 End Class

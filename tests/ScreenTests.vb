@@ -33,11 +33,11 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub EnterTurnsTheDisplayOffAndOnThroughCoredll()
+    Public Sub ScreenOffAndEnterSwitchTheDisplayThroughCoredll()
         Dim screen As PPCRunForm = Device.Forms.PPCRunForm
         screen.Show()
         Dim printed As String = NativeErrors(Sub()
-                                                 PressEnter(screen)
+                                                 screen.MenuItem17.PerformClick()
                                                  Assert.True(RunTracker.displayOff)
                                                  Assert.True(screen.tmrHaltPowerDown.Enabled)
                                                  screen.tmrHaltPowerDown.Interval = 100

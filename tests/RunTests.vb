@@ -1,0 +1,118 @@
+Imports Microsoft.WindowsMobile.Samples.Location
+
+Public Class RunTests
+    Inherits Sandbox
+
+    Private ReadOnly screen As PPCRunForm
+
+    ''' <summary>The Pocket PC screen just started, with the default settings: no run yet, and no start time.</summary>
+    Public Sub New()
+        RunTracker.settingsUnits = "standard"
+        RunTracker.settingsWeight = 150
+        RunTracker.settingsGoal = 1
+        RunTracker.settingsGPSSpeed = False
+        RunTracker.audioMile = False
+        RunTracker.ResetRun()
+        GetType(RunTracker).GetField("startTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "")
+        screen = Device.Forms.PPCRunForm
+        screen.Show()
+    End Sub
+
+    Private Shared Sub Fix(ByVal line As String)
+        RunTracker.gps_LocationChanged(Nothing, New LocationChangedEventArgs(New GpsPosition(line)))
+    End Sub
+
+    ''' <summary>
+    ''' Starts the run and, once RunTracker's 5 s between counted fixes have passed, walks 0.001 degrees
+    ''' of latitude north at 6 MPH: 0.0691 miles, the first fix only seeding the start.
+    ''' </summary>
+    Private Sub RunOneStep()
+        screen.MenuItem13.PerformClick()
+        Threading.Thread.Sleep(5100)
+        Fix("51.500,-0.12,6")
+        Fix("51.501,-0.12,6")
+    End Sub
+
+    <Fact>
+    Public Sub FixesGiveDistanceSpeedPaceAndCaloriesWhileRunning()
+        RunOneStep()
+        Pump(1100)
+        Assert.Equal("0.069", screen.lblMiles.Text)
+        Assert.InRange(Double.Parse(screen.lblMPH.Text), 40, 50)
+        Assert.Equal("10:00", screen.lblPace.Text)
+        Assert.Equal("1", screen.lblCals.Text)
+        Assert.Equal(7, screen.pbMile.Value)
+        Assert.Equal(7, screen.pbGoal.Value)
+
+        screen.MenuItem14.PerformClick()
+        Threading.Thread.Sleep(5100)
+        Fix("51.502,-0.12,6")
+        Assert.Equal("0.069", RunTracker.milesString)
+
+        RunTracker.settingsUnits = "metric"
+        screen.MenuItem13.PerformClick()
+        Fix("51.502,-0.12,6")
+        Assert.Equal("0.222", RunTracker.milesString)
+        Assert.Equal("6:14", RunTracker.paceString)
+    End Sub
+
+    <Fact>
+    Public Sub SaveRunWritesTheLogAndRouteThatViewLogLists()
+        Dim runsLog As String = Path.Combine(DataFolder, "runs.log")
+        RunTracker.settingsWeight = 300
+        screen.MenuItem15.PerformClick()
+        Assert.Equal("", File.ReadAllText(runsLog))
+        Assert.Empty(Directory.GetFiles(Path.Combine(DataFolder, "KML")))
+
+        RunOneStep()
+        screen.MenuItem15.PerformClick()
+        Dim fields As String() = File.ReadAllLines(runsLog)(0).Split(","c)
+        Assert.Equal({"0", "0.069"}, fields.Take(2))
+        Assert.True(DateTime.Parse(fields(4)).Subtract(DateTime.Parse(fields(3))).TotalSeconds >= 5)
+        Assert.InRange(Double.Parse(fields(5)), 20, 30)
+        Assert.Equal("6", fields(6))
+        Assert.Contains("-0.12,51.501", File.ReadAllText(Path.Combine(DataFolder, "KML", "run_0.kml")))
+
+        screen.MenuItem4.PerformClick()
+        Dim logScreen As viewLog = Device.Forms.viewLog
+        Assert.Equal("0.069 miles on " & fields(3), logScreen.lstLogs.Items(0))
+        Assert.Contains("Top Speed: 6", logScreen.lblDetails.Text)
+        Assert.Matches("^Total Miles: 0\.069; Total Time: 0:00:0[5-9]$", logScreen.lblTotals.Text)
+
+        RunOneStep()
+        Assert.Equal("0.069", RunTracker.milesString)
+        Assert.Equal("1", RunTracker.calsString)
+    End Sub
+
+    <Fact>
+    Public Sub ResetRunClearsTheScreensFigures()
+        RunOneStep()
+        screen.MenuItem6.PerformClick()
+        Pump(1100)
+        Assert.Equal("", screen.lblMiles.Text)
+        Assert.Equal("", screen.lblCals.Text)
+        Assert.Equal(0, screen.pbMile.Value)
+        Assert.Equal(0, screen.pbGoal.Value)
+    End Sub
+
+    ''' <summary>
+    ''' The test host outlives an exception on another thread that ends the program, so the run goes on
+    ''' in a process of its own.
+    ''' </summary>
+    <Fact>
+    Public Sub CrossingAMileWithItsSoundOnKeepsTheProgramAlive()
+        Assert.Equal("", RunInItsOwnProcess(NameOf(CrossAMileWithItsSoundOn)))
+    End Sub
+
+    Public Sub CrossAMileWithItsSoundOn()
+        RunTracker.audioMile = True
+        screen.MenuItem13.PerformClick()
+        Threading.Thread.Sleep(5100)
+        Fix("51.50,-0.12,6")
+        Fix("51.52,-0.12,6")
+        Pump(1500)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Assert.Equal("1.381", screen.lblMiles.Text)
+    End Sub
+End Class

@@ -1,0 +1,31 @@
+Public Class SettingsTests
+    Inherits Sandbox
+
+    <Fact>
+    Public Sub SavedSettingsRelabelTheScreenAndAreReadBackAtTheNextStart()
+        RunProgram(Sub()
+                       Device.Forms.PPCRunForm.MenuItem3.PerformClick()
+                       Dim form As settings = Device.Forms.settings
+                       form.rbUnits.Checked = True
+                       form.txtWeight.Text = "180"
+                       form.txtGoal.Text = "3"
+                       form.chbMileAudio.Checked = True
+                       form.MenuItem2.PerformClick()
+                       Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
+                   End Sub)
+        RunTracker.settingsUnits = "standard"
+        RunTracker.settingsWeight = 150
+        RunTracker.settingsGoal = 1
+        RunTracker.audioMile = False
+
+        RunProgram(Sub()
+                       Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
+                       Device.Forms.PPCRunForm.MenuItem3.PerformClick()
+                       Dim form As settings = Device.Forms.settings
+                       Assert.True(form.rbUnits.Checked)
+                       Assert.Equal("180", form.txtWeight.Text)
+                       Assert.Equal("3", form.txtGoal.Text)
+                       Assert.True(form.chbMileAudio.Checked)
+                   End Sub)
+    End Sub
+End Class
