@@ -194,6 +194,11 @@ Partial Class SPRunForm
         '
         Me.MenuItem9.Text = "About"
         '
+        'tmrUpdateDisplay
+        '
+        Me.tmrUpdateDisplay.Enabled = True
+        Me.tmrUpdateDisplay.Interval = 1000
+        '
         'lblLocation
         '
         Me.lblLocation.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)

@@ -1,5 +1,3 @@
-Imports Microsoft.WindowsMobile.Samples.Location
-
 Public Class RunTests
     Inherits Sandbox
 
@@ -16,10 +14,6 @@ Public Class RunTests
         GetType(RunTracker).GetField("startTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "")
         screen = Device.Forms.PPCRunForm
         screen.Show()
-    End Sub
-
-    Private Shared Sub Fix(ByVal line As String)
-        RunTracker.gps_LocationChanged(Nothing, New LocationChangedEventArgs(New GpsPosition(line)))
     End Sub
 
     ''' <summary>

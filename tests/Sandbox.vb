@@ -64,6 +64,11 @@ Public MustInherit Class Sandbox
         If failure IsNot Nothing Then Throw failure
     End Sub
 
+    ''' <summary>A GPS fix, "latitude,longitude,speed", reported as the GPS reports it.</summary>
+    Protected Shared Sub Fix(ByVal line As String)
+        RunTracker.gps_LocationChanged(Nothing, New Microsoft.WindowsMobile.Samples.Location.LocationChangedEventArgs(New Microsoft.WindowsMobile.Samples.Location.GpsPosition(line)))
+    End Sub
+
     ''' <summary>Pumps the UI thread's messages for the given time.</summary>
     Protected Shared Sub Pump(ByVal milliseconds As Integer)
         Dim until As DateTime = Now.AddMilliseconds(milliseconds)

@@ -19,10 +19,16 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub SmartphoneStartsTheSmartphoneScreen()
+    Public Sub SmartphoneStartShowsTheRunOnTheSmartphoneScreen()
         Environment.SetEnvironmentVariable("WINCE_PLATFORM", "Smartphone")
         Try
-            RunProgram(Sub() Assert.True(Device.Forms.SPRunForm.Visible))
+            RunProgram(Sub()
+                           Device.Forms.SPRunForm.MenuItem5.PerformClick()
+                           Fix("51.50,-0.12,6")
+                           Pump(1100)
+                           Assert.Equal("-0.12,51.5", Device.Forms.SPRunForm.lblLocation.Text)
+                           Assert.Equal("10:00", Device.Forms.SPRunForm.lblPace.Text)
+                       End Sub)
             Assert.True(RunTracker.isSmartphone)
         Finally
             Environment.SetEnvironmentVariable("WINCE_PLATFORM", Nothing)
