@@ -3,13 +3,8 @@ Public Class RunTests
 
     Private ReadOnly screen As PPCRunForm
 
-    ''' <summary>The Pocket PC screen just started, with the default settings: no run yet, and no start time.</summary>
+    ''' <summary>The Pocket PC screen just started: no run yet, and no start time.</summary>
     Public Sub New()
-        RunTracker.settingsUnits = "standard"
-        RunTracker.settingsWeight = 150
-        RunTracker.settingsGoal = 1
-        RunTracker.settingsGPSSpeed = False
-        RunTracker.audioMile = False
         RunTracker.ResetRun()
         GetType(RunTracker).GetField("startTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "")
         screen = Device.Forms.PPCRunForm

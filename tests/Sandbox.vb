@@ -1,7 +1,7 @@
 ''' <summary>
-''' Keeps each test out of the user's data: its own data folder (XDG_CONFIG_HOME), and for the whole
-''' run one writable copy of the device registry seed (MONO_REGISTRY_PATH, read once by Mono), its
-''' gpd0: values put back to the seed's 4 before each test.
+''' Starts each test from the default settings and keeps it out of the user's data: its own data
+''' folder (XDG_CONFIG_HOME), and for the whole run one writable copy of the device registry seed
+''' (MONO_REGISTRY_PATH, read once by Mono), its gpd0: values put back to the seed's 4 before each test.
 ''' </summary>
 Public MustInherit Class Sandbox
     Implements IDisposable
@@ -26,6 +26,7 @@ Public MustInherit Class Sandbox
         Directory.CreateDirectory(home)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", home)
         DataFolder = Path.Combine(home, "TrackMyRun.mobi")
+        DefaultSettings()
         For Each state As String In PowerStates
             Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(PowerKey & state & "\", True)
                 key.SetValue("gpd0:", 4)
@@ -38,6 +39,15 @@ Public MustInherit Class Sandbox
             open.Close()
         Next
         Directory.Delete(home, True)
+    End Sub
+
+    ''' <summary>RunTracker's settings as a program just started has them.</summary>
+    Protected Shared Sub DefaultSettings()
+        RunTracker.settingsUnits = "standard"
+        RunTracker.settingsWeight = 150
+        RunTracker.settingsGoal = 1
+        RunTracker.settingsGPSSpeed = False
+        RunTracker.audioMile = False
     End Sub
 
     ''' <summary>The gpd0: value of each of the three power states, read through the same key names as the program.</summary>

@@ -13,10 +13,7 @@ Public Class SettingsTests
                        form.MenuItem2.PerformClick()
                        Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
                    End Sub)
-        RunTracker.settingsUnits = "standard"
-        RunTracker.settingsWeight = 150
-        RunTracker.settingsGoal = 1
-        RunTracker.audioMile = False
+        DefaultSettings()
 
         RunProgram(Sub()
                        Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
