@@ -12,9 +12,10 @@ Public MustInherit Class Sandbox
     Private ReadOnly home As String
 
     Shared Sub New()
+        Dim registrySeed As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry")
         Dim registryCopy As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        For Each seed As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry"), "*", SearchOption.AllDirectories)
-            Dim target As String = registryCopy & seed.Substring(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry").Length)
+        For Each seed As String In Directory.GetFiles(registrySeed, "*", SearchOption.AllDirectories)
+            Dim target As String = registryCopy & seed.Substring(registrySeed.Length)
             Directory.CreateDirectory(Path.GetDirectoryName(target))
             File.Copy(seed, target)
         Next
