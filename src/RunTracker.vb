@@ -240,7 +240,6 @@ Module RunTracker
 
         ' Moved cals readings to every 5 seconds rather than unrealistically fast updates!
         If elapsed.TotalSeconds > 5 And loggingActive Then
-            tSeconds = tSeconds + elapsed.TotalSeconds
             tLog = tLog & "5sec "
             If position.LatitudeValid And position.LongitudeValid Then
                 ' The first valid fix only seeds oldLat/oldLng below and adds no distance. A
@@ -250,6 +249,7 @@ Module RunTracker
                     tLog = tLog & " gPos"
 
                     corrList = corrList & position.Longitude.ToString() & "," & position.Latitude.ToString() & vbLf
+                    tSeconds = tSeconds + elapsed.TotalSeconds
                     lastCoorRead = DateTime.Now()
                     ' Haversine distance on a sphere of radius R in km. For example, a 0.001
                     ' degree step in latitude gives dLat = 1.745e-5 rad, so d = 0.1112 km and md =

@@ -57,8 +57,9 @@ Public Class RunTests
         screen.MenuItem15.PerformClick()
         Dim fields As String() = File.ReadAllLines(runsLog)(0).Split(","c)
         Assert.Equal({"0", "0.069"}, fields.Take(2))
-        Assert.True(DateTime.Parse(fields(4)).Subtract(DateTime.Parse(fields(3))).TotalSeconds >= 5)
-        Assert.InRange(Double.Parse(fields(5)), 20, 30)
+        Dim seconds As Double = Double.Parse(fields(2))
+        Assert.InRange(seconds, 5, DateTime.Parse(fields(4)).Subtract(DateTime.Parse(fields(3))).TotalSeconds)
+        Assert.InRange(Double.Parse(fields(5)), 0.069 * 3600 / seconds, 0.0695 * 3600 / seconds)
         Assert.Equal("6", fields(6))
         Assert.Contains("-0.12,51.501", File.ReadAllText(Path.Combine(DataFolder, "KML", "run_0.kml")))
 
