@@ -376,12 +376,14 @@ Module RunTracker
             tLog = tLog & " gSpeed"
 
             Dim getSpeed As Double
+            Dim getRealSpeed As Double = realSpeed
 
             If settingsUnits = "standard" Then
                 getSpeed = position.Speed
             Else
-                ' Any value other than "standard" scales the GPS speed by 1.6.
+                ' Any value other than "standard" scales the GPS speed and the step's speed by 1.6.
                 getSpeed = position.Speed * 1.6
+                getRealSpeed = realSpeed * 1.6
             End If
 
             ' This guard keeps getSpeed non-zero before dividing. Pace is minutes per unit. For
@@ -408,13 +410,13 @@ Module RunTracker
                     ' the catch.
                     MPHString = getSpeed.ToString.Substring(0,4)
                 Else
-                    MPHString = realSpeed.ToString.Substring(0,4)
+                    MPHString = getRealSpeed.ToString.Substring(0,4)
                 End If
             Catch s as exception
                 If settingsGPSSpeed Then
                     MPHString = getSpeed.ToString()
                 Else
-                    MPHString = realSpeed.ToString()
+                    MPHString = getRealSpeed.ToString()
                 End If
             End Try
             

@@ -43,6 +43,10 @@ Public Class RunTests
         Fix("51.502,-0.12,6")
         Assert.Equal("0.222", RunTracker.milesString)
         Assert.Equal("6:14", RunTracker.paceString)
+        Dim kmh As Double = Double.Parse(RunTracker.MPHString)
+        RunTracker.settingsUnits = "standard"
+        Fix("51.502,-0.12,6")
+        Assert.InRange(kmh / Double.Parse(RunTracker.MPHString), 1.59, 1.61)
     End Sub
 
     <Fact>
