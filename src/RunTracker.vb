@@ -242,15 +242,14 @@ Module RunTracker
         If elapsed.TotalSeconds > 5 And loggingActive Then
             tLog = tLog & "5sec "
             If position.LatitudeValid And position.LongitudeValid Then
-                ' The first valid fix only seeds oldLat/oldLng below and adds no distance. A
-                ' stored fix lying exactly on the equator or the prime meridian also counts as no
-                ' previous fix.
+                ' The first valid fix only seeds oldLat/oldLng below and adds no distance; like
+                ' each counted fix, it starts the wait for the next step. A stored fix lying
+                ' exactly on the equator or the prime meridian also counts as no previous fix.
                 If Not oldLat = 0 And Not oldLng = 0 Then
                     tLog = tLog & " gPos"
 
                     corrList = corrList & position.Longitude.ToString() & "," & position.Latitude.ToString() & vbLf
                     tSeconds = tSeconds + elapsed.TotalSeconds
-                    lastCoorRead = DateTime.Now()
                     ' Haversine distance on a sphere of radius R in km. For example, a 0.001
                     ' degree step in latitude gives dLat = 1.745e-5 rad, so d = 0.1112 km and md =
                     ' 0.0691 miles.
@@ -368,6 +367,7 @@ Module RunTracker
                 End If
                 oldLat = position.Latitude
                 oldLng = position.Longitude
+                lastCoorRead = DateTime.Now()
             End If
         End If
 

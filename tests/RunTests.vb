@@ -12,13 +12,14 @@ Public Class RunTests
     End Sub
 
     ''' <summary>
-    ''' Starts the run and, once RunTracker's 5 s between counted fixes have passed, walks 0.001 degrees
-    ''' of latitude north at 6 MPH: 0.0691 miles, the first fix only seeding the start.
+    ''' Starts the run and, with RunTracker's 5 s before each counted fix, seeds the start and walks
+    ''' 0.001 degrees of latitude north at 6 MPH: 0.0691 miles in 5.1 s.
     ''' </summary>
     Private Sub RunOneStep()
         screen.MenuItem13.PerformClick()
         Threading.Thread.Sleep(5100)
         Fix("51.500,-0.12,6")
+        Threading.Thread.Sleep(5100)
         Fix("51.501,-0.12,6")
     End Sub
 
@@ -71,7 +72,7 @@ Public Class RunTests
         Dim logScreen As viewLog = Device.Forms.viewLog
         Assert.Equal("0.069 miles on " & fields(3), logScreen.lstLogs.Items(0))
         Assert.Contains("Top Speed: 6", logScreen.lblDetails.Text)
-        Assert.Matches("^Total Miles: 0\.069; Total Time: 0:00:0[5-9]$", logScreen.lblTotals.Text)
+        Assert.Matches("^Total Miles: 0\.069; Total Time: 0:00:1[0-9]$", logScreen.lblTotals.Text)
 
         RunOneStep()
         Assert.Equal("0.069", RunTracker.milesString)
@@ -103,6 +104,7 @@ Public Class RunTests
         screen.MenuItem13.PerformClick()
         Threading.Thread.Sleep(5100)
         Fix("51.50,-0.12,6")
+        Threading.Thread.Sleep(5100)
         Fix("51.52,-0.12,6")
         Pump(1500)
         GC.Collect()
