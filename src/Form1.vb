@@ -160,7 +160,7 @@ Partial Public Class Form1
 
         lblCals.Text = "status changed to:" + device.DeviceState.ToString
         ' Any state other than 1 turns the label red and reopens the receiver.
-        If device.DeviceState.ToString <> 1 Then
+        If device.DeviceState <> 1 Then
             lblCals.ForeColor = Color.Red
             gpsReceiver.Open()
         End If

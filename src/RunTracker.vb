@@ -213,7 +213,7 @@ Module RunTracker
         ' Open the GPS if it is already closed by
         ' pressing the button or turning the application
         ' on or off
-        if device.DeviceState.ToString <> 1 then
+        if device.DeviceState <> 1 then
             gps.Open()
         end if
     End Sub
