@@ -71,7 +71,6 @@ Partial Public Class Form1
 
         If tDistM <= 0 Then
             tDistM = 0.0
-            tDistM = 23.238
         End If
 
         ' The distance text is cut to 5 characters. For example, 3.14159 becomes "3.141".
@@ -104,6 +103,8 @@ Partial Public Class Form1
         Me.Timer1.Enabled = False
 
         tDistM = 0
+        tDistK = 0
+        topSpeed = 0
         tSeconds = 0
         lblMiles.Text = "0"
 
@@ -451,7 +452,7 @@ Partial Public Class Form1
 
 
         'Load Settings
-        Dim fsSettings As FileStream
+        Dim fsSettings As FileStream = Nothing
         Try
             fsSettings = New FileStream(System.Environment.GetFolderPath(&H1A) + "/TrackMyRun.mobi/settings.txt", FileMode.Open, FileAccess.Read)
 
@@ -487,7 +488,7 @@ Partial Public Class Form1
             End While
             readerSettings.Close()
         Catch ex As Exception
-
+            If fsSettings IsNot Nothing Then fsSettings.Close()
         End Try
 
         'Reads Settings
@@ -547,8 +548,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
-        ' tDistK and the speed figures are not cleared here.
         tDistM = 0.0
+        tDistK = 0.0
+        topSpeed = 0.0
         tSeconds = 0
         pbGoal.Value = 0
         pbMile.Value = 0
