@@ -12,6 +12,13 @@ Public Class settings
 
     'Save the information to disk
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+        ' Weight and goal are read before settings.txt is replaced, so an empty or non-numeric one
+        ' leaves the file and every setting as they were.
+        Dim weight, goal As Double
+        If Not Double.TryParse(txtWeight.Text, weight) Or Not Double.TryParse(txtGoal.Text, goal) Then
+            MsgBox("Weight and goal must be numbers")
+            Exit Sub
+        End If
         ' FileMode.Create replaces any existing file, and the TrackMyRun.mobi folder must already
         ' exist.
         Dim settingsFileStream As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/TrackMyRun.mobi/" & "settings.txt", FileMode.Create, FileAccess.Write)
@@ -26,11 +33,9 @@ Public Class settings
             RunTracker.settingsUnits = "metric"
         End If
         settingsStream.WriteLine(txtWeight.Text)
-        ' Double.Parse throws on empty or non-numeric text, ending the save after the units value
-        ' is already set.
-        RunTracker.settingsWeight = Double.Parse(txtWeight.Text)
+        RunTracker.settingsWeight = weight
         settingsStream.WriteLine(txtGoal.Text)
-        RunTracker.settingsGoal = Double.Parse(txtGoal.Text)
+        RunTracker.settingsGoal = goal
 
         If cbxAudio.Checked Then
             settingsStream.WriteLine("true")

@@ -12,6 +12,11 @@ Public Class SettingsTests
                        form.chbMileAudio.Checked = True
                        form.MenuItem2.PerformClick()
                        Assert.Equal("Kilometers", Device.Forms.PPCRunForm.lblDistanceHeader.Text)
+
+                       form.rbUnit.Checked = True
+                       form.txtWeight.Text = ""
+                       Assert.Equal(1, MessagesShown(Sub() form.MenuItem2.PerformClick()))
+                       Assert.Equal("metric", RunTracker.settingsUnits)
                    End Sub)
         DefaultSettings()
 
