@@ -17,6 +17,7 @@ Public Class viewLog
     End Sub
 
     Sub ReloadLogs()
+        Dim outLogFS As FileStream = Nothing
         Try
 
             lstLogs.Items.Clear()
@@ -26,7 +27,7 @@ Public Class viewLog
             Dim runTotalSpan As New TimeSpan
 
             'look the logs up
-            Dim outLogFS As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/runs.log", FileMode.Open, FileAccess.Read)
+            outLogFS = New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/runs.log", FileMode.Open, FileAccess.Read)
             Dim objLogSR As New StreamReader(outLogFS)
             Dim xRunCount As Integer = 0
             objLogSR.BaseStream.Seek(0, SeekOrigin.Begin)
@@ -101,8 +102,8 @@ Public Class viewLog
 
                 Next LogSelectIdx
 
-                ' Hours is 0 to 23, so whole days are dropped; 1 h 5 min 3 s shows as "1:05:03".
-                lblTotals.Text = "Total Miles: " + runLength.ToString() + "; Total Time: " + runTotalSpan.Hours.ToString() + ":" + runTotalSpan.Minutes.ToString().PadLeft(2, "0") + ":" + runTotalSpan.Seconds.ToString().PadLeft(2, "0")
+                ' Whole days count as hours; 1 h 5 min 3 s shows as "1:05:03", and 25 h as "25:00:00".
+                lblTotals.Text = "Total Miles: " + runLength.ToString() + "; Total Time: " + Fix(runTotalSpan.TotalHours).ToString() + ":" + runTotalSpan.Minutes.ToString().PadLeft(2, "0") + ":" + runTotalSpan.Seconds.ToString().PadLeft(2, "0")
 
             Else
                 lblTotals.Text = "empty file foo"
@@ -112,6 +113,9 @@ Public Class viewLog
 
         Catch ex As Exception
             lblTotals.Text += ex.Message.ToString()
+            ' A line that fails to load must not keep runs.log open, or the next Save Run cannot
+            ' append to it.
+            If outLogFS IsNot Nothing Then outLogFS.Close()
         End Try
     End Sub
 
@@ -130,6 +134,8 @@ Public Class viewLog
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
 
         Dim runLogIdx As Integer = lstLogs.SelectedIndex
+        ' With no runs there is no route to show.
+        If runLogIdx < 0 Then Exit Sub
 
         ' The list index counts only non-empty log lines, so run_2.kml is the third such line.
         System.Diagnostics.Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/KML/run_" + runLogIdx.ToString() + ".kml", "")

@@ -80,6 +80,17 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub ViewMapWantsARunAndViewLogTotalsWholeDays()
+        screen.MenuItem4.PerformClick()
+        Dim logScreen As viewLog = Device.Forms.viewLog
+        logScreen.MenuItem5.PerformClick()
+
+        File.WriteAllText(Path.Combine(DataFolder, "runs.log"), "0,2.000,90000,12/15/2026 09:00:00,12/16/2026 10:00:00,1,1" & vbLf & vbLf)
+        logScreen.ReloadLogs()
+        Assert.Equal("Total Miles: 2; Total Time: 25:00:00", logScreen.lblTotals.Text)
+    End Sub
+
+    <Fact>
     Public Sub ResetRunClearsTheScreensFigures()
         RunOneStep()
         screen.MenuItem6.PerformClick()
