@@ -91,7 +91,7 @@ Partial Public Class Form1
         lblLocation.Text = "no lock"
 
         Dim writeMiles As FileStream
-        writeMiles = New FileStream(System.Environment.GetFolderPath(&H1A) + "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
+        writeMiles = New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
         Dim writerMiles As New StreamWriter(writeMiles)
 
         writerMiles.BaseStream.Seek(0, SeekOrigin.End)
@@ -109,15 +109,15 @@ Partial Public Class Form1
         lblMiles.Text = "0"
 
         ' FileMode.Create overwrites any existing route file that has the same run count.
-        writeMiles = New FileStream(System.Environment.GetFolderPath(&H1A) + "/TrackMyRun.mobi/KML/run_" + viewLog.runCount.ToString + ".kml", FileMode.Create, FileAccess.Write)
+        writeMiles = New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/KML/run_" + viewLog.runCount.ToString + ".kml", FileMode.Create, FileAccess.Write)
         writerMiles = New StreamWriter(writeMiles)
-        writerMiles.WriteLine("<?xml version=" + ChrW(34) + "1.0" + ChrW(34) + " encoding=" + ChrW(34) + "UTF-8" + ChrW(34) + "?>")
-        writerMiles.WriteLine("<kml xmlns=" + ChrW(34) + "http://www.opengis.net/kml/2.2" + ChrW(34) + ">")
+        writerMiles.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
+        writerMiles.WriteLine("<kml xmlns=""http://www.opengis.net/kml/2.2"">")
         writerMiles.WriteLine("<Document>")
 
         writerMiles.WriteLine("<name>" + kmlHeader + "</name>")
         writerMiles.WriteLine("<description>" + runDetails + "</description>")
-        writerMiles.WriteLine("<Style id=" + ChrW(34) + "yellowLineGreenPoly" + ChrW(34) + ">")
+        writerMiles.WriteLine("<Style id=""yellowLineGreenPoly"">")
         writerMiles.WriteLine("<LineStyle>")
         writerMiles.WriteLine("<color>ff170cac</color>")
         writerMiles.WriteLine("<width>4</width>")
@@ -390,7 +390,7 @@ Partial Public Class Form1
         gpsReceiver = New Gps()
 
         ' The folder must exist before runs.log and the KML files are opened.
-        Dim folderInfo As DirectoryInfo = New DirectoryInfo(System.Environment.GetFolderPath(&H1A) + "\TrackMyRun.mobi")
+        Dim folderInfo As DirectoryInfo = New DirectoryInfo(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\TrackMyRun.mobi")
 
         Try
             If (Not folderInfo.Exists) Then
@@ -404,12 +404,12 @@ Partial Public Class Form1
         Dim writeMiles As FileStream
         ' Opening in Append mode and closing at once creates runs.log if it is missing, without
         ' emptying an existing log.
-        writeMiles = New FileStream(System.Environment.GetFolderPath(&H1A) + "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
+        writeMiles = New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/runs.log", FileMode.Append, FileAccess.Write)
         Dim writerMiles As New StreamWriter(writeMiles)
         writerMiles.Close()
 
 
-        folderInfo = New DirectoryInfo(System.Environment.GetFolderPath(&H1A) + "\TrackMyRun.mobi\KML")
+        folderInfo = New DirectoryInfo(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\TrackMyRun.mobi\KML")
         Try
             If (Not folderInfo.Exists) Then
                 folderInfo.Create()
@@ -454,7 +454,7 @@ Partial Public Class Form1
         'Load Settings
         Dim fsSettings As FileStream = Nothing
         Try
-            fsSettings = New FileStream(System.Environment.GetFolderPath(&H1A) + "/TrackMyRun.mobi/settings.txt", FileMode.Open, FileAccess.Read)
+            fsSettings = New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/settings.txt", FileMode.Open, FileAccess.Read)
 
             Dim mCounter As Integer
             Dim readerSettings As New StreamReader(fsSettings)
