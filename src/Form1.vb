@@ -373,17 +373,17 @@ Partial Public Class Form1
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Writes back the values captured in Form1_Load. If Load stopped before capturing them,
         ' these fields still hold 0 and 0 is written.
-        Dim CurrentUserKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
-        CurrentUserKey.SetValue("gpd0:", oldGPSRegistryUnattended)
-        CurrentUserKey.Close()
+        Dim powerStateKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistryUnattended)
+        powerStateKey.Close()
 
-        CurrentUserKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
-        CurrentUserKey.SetValue("gpd0:", oldGPSRegistryResuming)
-        CurrentUserKey.Close()
+        powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistryResuming)
+        powerStateKey.Close()
 
-        CurrentUserKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
-        CurrentUserKey.SetValue("gpd0:", oldGPSRegistrySuspend)
-        CurrentUserKey.Close()
+        powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistrySuspend)
+        powerStateKey.Close()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -425,23 +425,23 @@ Partial Public Class Form1
         'set GPS to run all the time
         Dim zeroSleep As Integer = 0
         'Unattended state
-        Dim esiRegKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
+        Dim powerStateKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
         ' The old value must be read before SetValue overwrites it, because Form1_Closing writes
         ' these saved fields back. If the value is absent, the default passed to GetValue is the
         ' one saved.
-        oldGPSRegistryUnattended = CInt(esiRegKey.GetValue("gpd0:", 4))
-        esiRegKey.SetValue("gpd0:", zeroSleep)
-        esiRegKey.Close()
+        oldGPSRegistryUnattended = CInt(powerStateKey.GetValue("gpd0:", 4))
+        powerStateKey.SetValue("gpd0:", zeroSleep)
+        powerStateKey.Close()
         'resuming state
-        esiRegKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
-        oldGPSRegistryResuming = CInt(esiRegKey.GetValue("gpd0:", 4))
-        esiRegKey.SetValue("gpd0:", zeroSleep)
-        esiRegKey.Close()
+        powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
+        oldGPSRegistryResuming = CInt(powerStateKey.GetValue("gpd0:", 4))
+        powerStateKey.SetValue("gpd0:", zeroSleep)
+        powerStateKey.Close()
         'Suspend state
-        esiRegKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
-        oldGPSRegistrySuspend = CInt(esiRegKey.GetValue("gpd0:", 4))
-        esiRegKey.SetValue("gpd0:", zeroSleep)
-        esiRegKey.Close()
+        powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
+        oldGPSRegistrySuspend = CInt(powerStateKey.GetValue("gpd0:", 4))
+        powerStateKey.SetValue("gpd0:", zeroSleep)
+        powerStateKey.Close()
 
 
         updateDataHandler = New EventHandler(AddressOf UpdateData)

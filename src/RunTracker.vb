@@ -73,18 +73,18 @@ Module RunTracker
     ''' hold 0 and 0 is written.
     ''' </summary>
     Public Sub AppClosing()
-        Dim regKeyAppPath As Microsoft.Win32.RegistryKey
-        regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
-        regKeyAppPath.SetValue("gpd0:", oldGPSRegistryUnattended)
-        regKeyAppPath.Close()
+        Dim powerStateKey As Microsoft.Win32.RegistryKey
+        powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistryUnattended)
+        powerStateKey.Close()
 
-        regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
-        regKeyAppPath.SetValue("gpd0:", oldGPSRegistryResuming)
-        regKeyAppPath.Close()
+        powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistryResuming)
+        powerStateKey.Close()
 
-        regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
-        regKeyAppPath.SetValue("gpd0:", oldGPSRegistrySuspend)
-        regKeyAppPath.Close()
+        powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
+        powerStateKey.SetValue("gpd0:", oldGPSRegistrySuspend)
+        powerStateKey.Close()
     End Sub
 
     Public Sub SetupDefaults()
@@ -92,13 +92,13 @@ Module RunTracker
         AddHandler gps.LocationChanged, AddressOf gps_LocationChanged
         AddHandler gps.DeviceStateChanged, AddressOf gps_StateChanged
 
-        Dim dirPerson As DirectoryInfo
+        Dim folderInfo As DirectoryInfo
 
         ' Create Runs Folder
-        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi")
+        folderInfo = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi")
         try
-            if(Not dirPerson.Exists)
-            dirPerson.Create()
+            if(Not folderInfo.Exists)
+            folderInfo.Create()
             end if
             Catch e As Exception
                 Console.WriteLine("The process failed: {0}", e.ToString())
@@ -109,10 +109,10 @@ Module RunTracker
         sw.Close()
         fs.Close()
         ' Create KML Files Folder
-        dirPerson = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi\KML")
+        folderInfo = new DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)  & "\TrackMyRun.mobi\KML")
         try
-            if(Not dirPerson.Exists)
-            dirPerson.Create()
+            if(Not folderInfo.Exists)
+            folderInfo.Create()
             end if
             Catch e As Exception
                 Console.WriteLine("The process failed: {0}", e.ToString())
@@ -126,27 +126,27 @@ Module RunTracker
         End Try
 
 
-        Dim regKeyAppPath As Microsoft.Win32.RegistryKey
+        Dim powerStateKey As Microsoft.Win32.RegistryKey
 
-        Dim newRootValue As Integer = 0
+        Dim zeroSleep As Integer = 0
         Try
-            regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
+            powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Unattended\", True)
             ' The previous gpd0: value is kept so AppClosing can restore it, with 4 read back when
             ' the value is absent. Writing 0 to all three power states is how the GPS stays
             ' powered during a run.
-            oldGPSRegistryUnattended = regKeyAppPath.GetValue("gpd0:", 4)
-            regKeyAppPath.SetValue("gpd0:", newRootValue)
-            regKeyAppPath.Close()
+            oldGPSRegistryUnattended = powerStateKey.GetValue("gpd0:", 4)
+            powerStateKey.SetValue("gpd0:", zeroSleep)
+            powerStateKey.Close()
 
-            regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
-            oldGPSRegistryResuming = regKeyAppPath.GetValue("gpd0:", 4)
-            regKeyAppPath.SetValue("gpd0:", newRootValue)
-            regKeyAppPath.Close()
+            powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
+            oldGPSRegistryResuming = powerStateKey.GetValue("gpd0:", 4)
+            powerStateKey.SetValue("gpd0:", zeroSleep)
+            powerStateKey.Close()
 
-            regKeyAppPath = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
-            oldGPSRegistrySuspend = regKeyAppPath.GetValue("gpd0:", 4)
-            regKeyAppPath.SetValue("gpd0:", newRootValue)
-            regKeyAppPath.Close()
+            powerStateKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
+            oldGPSRegistrySuspend = powerStateKey.GetValue("gpd0:", 4)
+            powerStateKey.SetValue("gpd0:", zeroSleep)
+            powerStateKey.Close()
         Catch ex As Exception
             MsgBox("Failed to modify power settings")
         End Try
