@@ -169,7 +169,7 @@ Partial Public Class Form1
     End Sub
     Private Sub UpdateData(ByVal sender As Object, ByVal args As EventArgs)
 
-        Dim uncomment As String = "s: "
+        Dim tLog As String = "s: "
 
         ' The timer starts on the first location event, not in StartLog, so seconds are only
         ' counted once the receiver reports.
@@ -182,9 +182,9 @@ Partial Public Class Form1
         ' so no point is stored in the first 5 seconds after launch.
         TS = Now.Subtract(lastCoorRead)
         If TS.TotalSeconds > 5 Then
-            uncomment = uncomment + "5sec "
+            tLog = tLog + "5sec "
             If position.LatitudeValid = True And position.LongitudeValid = True Then
-                uncomment = uncomment + " gPos"
+                tLog = tLog + " gPos"
                 ' KML expects longitude before latitude, one point per line, so keep this order.
                 corrList = corrList + position.Longitude.ToString + "," + position.Latitude.ToString + vbLf
                 lastCoorRead = DateTime.Now
@@ -194,9 +194,9 @@ Partial Public Class Form1
         End If
 
         Dim curSpeed As Double
-        Dim minsPerMile As Double
+        Dim paceMinutes As Double
         If position.SpeedValid = True Then
-            uncomment = uncomment + " gSpeed"
+            tLog = tLog + " gSpeed"
             If settingsUnits = "standard" Then
                 curSpeed = position.Speed
             Else
@@ -206,11 +206,11 @@ Partial Public Class Form1
             ' This check avoids dividing by zero. Pace uses curSpeed, so in metric it is minutes
             ' per km. For example, 6.4 gives 9.375 minutes, which shows as "9:22".
             If position.Speed > 0 Then
-                minsPerMile = 0.0
-                minsPerMile = 60 / curSpeed
-                Dim minutes As Integer = Math.Floor(minsPerMile)
+                paceMinutes = 0.0
+                paceMinutes = 60 / curSpeed
+                Dim minutes As Integer = Math.Floor(paceMinutes)
                 ' Multiply the decimal portion of minutes per mile by 60 to get seconds.
-                Dim seconds As Integer = Math.Floor((60 * (minsPerMile - minutes)))
+                Dim seconds As Integer = Math.Floor((60 * (paceMinutes - minutes)))
 
                 ' A single-digit seconds value gets a leading zero, so 5 seconds shows as ":05".
                 If seconds.ToString.Length = 1 Then
@@ -231,7 +231,7 @@ Partial Public Class Form1
         End If
 
         Try
-            If storeDebug = True Then debugLog.lstLog.Items.Add(uncomment)
+            If storeDebug = True Then debugLog.lstLog.Items.Add(tLog)
         Catch ex As Exception
 
         End Try
@@ -285,15 +285,15 @@ Partial Public Class Form1
 
                 Dim earthRadius As Double = earthRadiusKilometers
 
-                Dim haversin_d1 As Double = DegreesToRadians(position.Latitude - oldLat)
-                Dim haversin_d2 As Double = DegreesToRadians(position.Longitude - oldLng)
+                Dim dLat As Double = DegreesToRadians(position.Latitude - oldLat)
+                Dim dLng As Double = DegreesToRadians(position.Longitude - oldLng)
 
                 ' For example, a step of 0.001 degrees of latitude is 1.745e-5 radians, which
                 ' gives about 0.111 km, or about 0.069 miles.
-                Dim haversin_a1 As Double = System.Math.Sin(haversin_d1 / 2.0) * System.Math.Sin(haversin_d1 / 2.0) + System.Math.Cos(DegreesToRadians(oldLat)) * System.Math.Cos(DegreesToRadians(position.Latitude)) * System.Math.Sin(haversin_d2 / 2.0) * System.Math.Sin(haversin_d2 / 2.0)
-                Dim haversin_c1 As Double = 2.0 * System.Math.Atan2(System.Math.Sqrt(haversin_a1), System.Math.Sqrt(1.0 - haversin_a1))
+                Dim a As Double = System.Math.Sin(dLat / 2.0) * System.Math.Sin(dLat / 2.0) + System.Math.Cos(DegreesToRadians(oldLat)) * System.Math.Cos(DegreesToRadians(position.Latitude)) * System.Math.Sin(dLng / 2.0) * System.Math.Sin(dLng / 2.0)
+                Dim c As Double = 2.0 * System.Math.Atan2(System.Math.Sqrt(a), System.Math.Sqrt(1.0 - a))
 
-                Dim distance_km As Double = earthRadius * haversin_c1
+                Dim distance_km As Double = earthRadius * c
                 Dim distance_miles As Double = distance_km * 0.621371192
                 Dim cSpeed As Double = position.Speed
                 If cSpeed > topSpeed Then topSpeed = cSpeed
@@ -323,18 +323,18 @@ Partial Public Class Form1
 
             ' The fraction of the current mile fills the bar. For example, 2.37 miles gives 37 on
             ' a 0 to 100 bar.
-            Dim remDec As Double = tDistM - Math.Floor(tDistM)
-            Dim decP As Double = remDec * 100
-            pbMile.Value = decP
+            Dim mileFraction As Double = tDistM - Math.Floor(tDistM)
+            Dim milePercent As Double = mileFraction * 100
+            pbMile.Value = milePercent
 
             ' The distance as a share of the goal. For example, 1.5 miles of a 2.0 goal gives 75.
             ' A value over 100 makes the Value setter throw, and the catch pins the bar at 100. A
             ' zero goal gives a ratio that cannot become an Integer, so it also lands in the
             ' catch.
-            Dim remDecq As Double = tDistM / settingsGoal
-            Dim decPq As Double = remDecq * 100
+            Dim goalFraction As Double = tDistM / settingsGoal
+            Dim goalPercent As Double = goalFraction * 100
             Try
-                pbGoal.Value = decPq
+                pbGoal.Value = goalPercent
             Catch ex As Exception
                 pbGoal.Value = 100
             End Try

@@ -390,15 +390,15 @@ Module RunTracker
             ' example, a speed of 7 gives 8.571, shown as "8:34".
             If position.Speed > 0 Then
                 ' Work out pace here!
-                Dim touchPaceNum as Double = 0
-                touchPaceNum = 60 / getSpeed
-                Dim decMins as Integer = Int(touchPaceNum)
-                Dim secs as Integer = Int(60 * (touchPaceNum - decMins))
+                Dim paceMinutes as Double = 0
+                paceMinutes = 60 / getSpeed
+                Dim minutes as Integer = Int(paceMinutes)
+                Dim secs as Integer = Int(60 * (paceMinutes - minutes))
                 ' Single-digit seconds are zero-padded so that 8 minutes 5 seconds reads "8:05".
                 If secs.ToString().Length = 1 Then
-                    paceString = decMins.ToString() & ":0" & secs.ToString()
+                    paceString = minutes.ToString() & ":0" & secs.ToString()
                 Else
-                    paceString = decMins.ToString() & ":" & secs.ToString()
+                    paceString = minutes.ToString() & ":" & secs.ToString()
                 End If
 
             End If
