@@ -83,7 +83,7 @@ Partial Public Class Form1
         ' The header and details are built before the totals are reset below, so they carry this
         ' run's values.
         Dim kmlHeader As String = "RUN ID: " + viewLog.runCount.ToString + " on " + DateTime.Now.ToString
-        runDetails = startTime.ToString + " to " + DateTime.Now.ToString + "<br />" + vbLf
+        runDetails = startTime + " to " + DateTime.Now.ToString + "<br />" + vbLf
         runDetails = runDetails + "Distance: " + tDistMT + " miles<br />" + vbLf
         runDetails = runDetails + "Top Speed: " + topSpeed.ToString + " MPH<br />" + vbLf
         runDetails = runDetails + "Avg Speed: " + averageSpeed.ToString + " MPH<br />"
@@ -206,7 +206,6 @@ Partial Public Class Form1
             ' This check avoids dividing by zero. Pace uses curSpeed, so in metric it is minutes
             ' per km. For example, 6.4 gives 9.375 minutes, which shows as "9:22".
             If position.Speed > 0 Then
-                paceMinutes = 0.0
                 paceMinutes = 60 / curSpeed
                 Dim minutes As Integer = Math.Floor(paceMinutes)
                 ' Multiply the decimal portion of minutes per mile by 60 to get seconds.
@@ -283,8 +282,6 @@ Partial Public Class Form1
                 ' Haversine Formula
                 Const earthRadiusKilometers As Double = 6371.0
 
-                Dim earthRadius As Double = earthRadiusKilometers
-
                 Dim dLat As Double = DegreesToRadians(position.Latitude - oldLat)
                 Dim dLng As Double = DegreesToRadians(position.Longitude - oldLng)
 
@@ -293,10 +290,9 @@ Partial Public Class Form1
                 Dim a As Double = System.Math.Sin(dLat / 2.0) * System.Math.Sin(dLat / 2.0) + System.Math.Cos(DegreesToRadians(oldLat)) * System.Math.Cos(DegreesToRadians(position.Latitude)) * System.Math.Sin(dLng / 2.0) * System.Math.Sin(dLng / 2.0)
                 Dim c As Double = 2.0 * System.Math.Atan2(System.Math.Sqrt(a), System.Math.Sqrt(1.0 - a))
 
-                Dim distance_km As Double = earthRadius * c
+                Dim distance_km As Double = earthRadiusKilometers * c
                 Dim distance_miles As Double = distance_km * 0.621371192
-                Dim cSpeed As Double = position.Speed
-                If cSpeed > topSpeed Then topSpeed = cSpeed
+                If position.Speed > topSpeed Then topSpeed = position.Speed
                 tDistM = tDistM + distance_miles
                 tDistK = tDistK + distance_km
 
@@ -366,8 +362,7 @@ Partial Public Class Form1
 
     Private Function DegreesToRadians(ByVal degrees As Double) As Double
         ' 57.29578 is 180 divided by pi.
-        Dim radians As Double = degrees / 57.29578
-        Return radians
+        Return degrees / 57.29578
     End Function
 
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -429,17 +424,17 @@ Partial Public Class Form1
         ' The old value must be read before SetValue overwrites it, because Form1_Closing writes
         ' these saved fields back. If the value is absent, the default passed to GetValue is the
         ' one saved.
-        oldGPSRegistryUnattended = CInt(powerStateKey.GetValue("gpd0:", 4))
+        oldGPSRegistryUnattended = powerStateKey.GetValue("gpd0:", 4)
         powerStateKey.SetValue("gpd0:", zeroSleep)
         powerStateKey.Close()
         'resuming state
         powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Resuming\", True)
-        oldGPSRegistryResuming = CInt(powerStateKey.GetValue("gpd0:", 4))
+        oldGPSRegistryResuming = powerStateKey.GetValue("gpd0:", 4)
         powerStateKey.SetValue("gpd0:", zeroSleep)
         powerStateKey.Close()
         'Suspend state
         powerStateKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Power\State\Suspend\", True)
-        oldGPSRegistrySuspend = CInt(powerStateKey.GetValue("gpd0:", 4))
+        oldGPSRegistrySuspend = powerStateKey.GetValue("gpd0:", 4)
         powerStateKey.SetValue("gpd0:", zeroSleep)
         powerStateKey.Close()
 
@@ -456,9 +451,7 @@ Partial Public Class Form1
         Try
             fsSettings = New FileStream(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/TrackMyRun.mobi/settings.txt", FileMode.Open, FileAccess.Read)
 
-            Dim mCounter As Integer
             Dim readerSettings As New StreamReader(fsSettings)
-            mCounter = 0
             readerSettings.BaseStream.Seek(0, SeekOrigin.Begin)
             ' The file is read in blocks of five lines: units, weight, goal, audio, GPS auto load.
             ' If there are several blocks, the last one wins. A missing file or a parse error

@@ -162,7 +162,6 @@ Module RunTracker
         ' kept and the rest keep their defaults. Extra lines start another block that overwrites
         ' the first.
         Try
-            Dim runCount As Integer = 0
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
             Dim line As String
             While Not sr.EndOfStream
@@ -390,8 +389,7 @@ Module RunTracker
             ' example, a speed of 7 gives 8.571, shown as "8:34".
             If position.Speed > 0 Then
                 ' Work out pace here!
-                Dim paceMinutes as Double = 0
-                paceMinutes = 60 / getSpeed
+                Dim paceMinutes as Double = 60 / getSpeed
                 Dim minutes as Integer = Int(paceMinutes)
                 Dim secs as Integer = Int(60 * (paceMinutes - minutes))
                 ' Single-digit seconds are zero-padded so that 8 minutes 5 seconds reads "8:05".
@@ -462,8 +460,7 @@ Module RunTracker
     ''' 57.29578 is 180/pi. For example, 90 degrees gives 1.5708.
     ''' </summary>
     Public Function DegreesToRadians(ByVal degrees As Double) As Double
-        Dim degToRads As Double = degrees / 57.29578
-        Return degToRads
+        Return degrees / 57.29578
     End Function
 
     Public Sub StartLog()
@@ -495,7 +492,7 @@ Module RunTracker
                 stDistance = stDistance.Substring(0,5)
             End If
             Dim runTitle As String = "RUN ID: " & viewLog.runCount.ToString & " on " & DateTime.Now().ToString
-            stLogLine = startTime.ToString & " to " & DateTime.Now().ToString & "<br />" & vbLf
+            stLogLine = startTime & " to " & DateTime.Now().ToString & "<br />" & vbLf
             stLogLine = stLogLine & "Distance: " & stDistance & " miles<br />" & vbLf
             stLogLine = stLogLine & "Top Speed: " & topSpeed.ToString() & " MPH<br />" & vbLf
             stLogLine = stLogLine & "Avg Speed: " & averageSpeed.ToString() & " MPH<br />"

@@ -112,7 +112,7 @@ Public Class viewLog
             End If
 
         Catch ex As Exception
-            lblTotals.Text += ex.Message.ToString()
+            lblTotals.Text += ex.Message
             ' A line that fails to load must not keep runs.log open, or the next Save Run cannot
             ' append to it.
             If outLogFS IsNot Nothing Then outLogFS.Close()
